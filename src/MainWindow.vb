@@ -493,6 +493,10 @@ Public Class MainWindow
         MessageBox.Show("XQT version " & Application.ProductVersion & " developed by Jane Sample." & vbCrLf & vbCrLf & "http://www.sample-vendor.example/", "About XQT", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
+    Private Sub CloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
     Private Sub LoadQueryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadQueryToolStripMenuItem.Click, btnOpen.Click
         DoLoad()
     End Sub

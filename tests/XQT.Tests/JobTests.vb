@@ -9,6 +9,13 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub FileCloseClosesTheWindow()
+        Dim W As MainWindow = Start()
+        W.CloseToolStripMenuItem.PerformClick()
+        Assert.True(W.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub AboutNamesTheProgramAndVersion()
         Dim W As MainWindow = Start()
         Dim Said As String = ""
