@@ -18,13 +18,10 @@ Public Class JobTests
     <Fact>
     Public Sub AboutNamesTheProgramAndVersion()
         Dim W As MainWindow = Start()
-        Dim Said As String = ""
-        Answer(Sub() W.AboutXQTToolStripMenuItem.PerformClick(), Sub(F)
-                                                                     Said = Message(F)
-                                                                     F.Close()
-                                                                 End Sub)
+        Dim Said As New List(Of String)
+        Answer(Sub() W.AboutXQTToolStripMenuItem.PerformClick(), Note(Said))
         Dim Version As String = GetType(MainWindow).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyInformationalVersionAttribute), False).Cast(Of Reflection.AssemblyInformationalVersionAttribute).Single.InformationalVersion
-        Assert.StartsWith("XQT version " & Version & " ", Said)
+        Assert.StartsWith("XQT version " & Version & " ", Said.Single)
     End Sub
 
     <Fact>
@@ -62,10 +59,7 @@ Public Class JobTests
                                                                                Stayed = F.Visible
                                                                                DirectCast(F, ConnectToXmlDialog).txtFilename.Text = Broken
                                                                                DirectCast(F, ConnectToXmlDialog).btnOK.PerformClick()
-                                                                           End Sub, Sub(F)
-                                                                                        Said.Add(Message(F))
-                                                                                        F.Close()
-                                                                                    End Sub, Sub(F)
+                                                                           End Sub, Note(Said), Sub(F)
                                                                                                  Said.Add(F.Text)
                                                                                                  F.Close()
                                                                                              End Sub)
@@ -165,12 +159,9 @@ Public Class JobTests
         Direct(W, "Record/Artist" & vbCrLf & "Record/Year")
         Assert.Equal("Record/Year", W.tvElements.Nodes(0).Text)
         Assert.Equal("Elements in result: 3", W.lblResult.Text)
-        Dim Said As String = ""
-        Answer(Sub() Direct(W, "connectexample Nothing"), Sub(F)
-                                                             Said = Message(F)
-                                                             F.Close()
-                                                         End Sub)
-        Assert.Equal("No such example.", Said)
+        Dim Said As New List(Of String)
+        Answer(Sub() Direct(W, "connectexample Nothing"), Note(Said))
+        Assert.Equal("No such example.", Said.Single)
     End Sub
 
     <Fact>
@@ -210,12 +201,9 @@ Public Class JobTests
         Dim W As MainWindow = Example()
         W.tvElements.Nodes(0).Expand()
         W.tvElements.SelectedNode = W.tvElements.Nodes(0).Nodes(0)
-        Dim Said As String = ""
-        Answer(Sub() DoubleClick(W.lvAttributes.Items(0)), Sub(F)
-                                                               Said = Message(F)
-                                                               F.Close()
-                                                           End Sub)
-        Assert.Equal("Name: ""ID""" & vbCrLf & "Value: ""6112""", Said)
+        Dim Said As New List(Of String)
+        Answer(Sub() DoubleClick(W.lvAttributes.Items(0)), Note(Said))
+        Assert.Equal("Name: ""ID""" & vbCrLf & "Value: ""6112""", Said.Single)
     End Sub
 
     <Fact>
@@ -242,14 +230,10 @@ Public Class JobTests
         Cfg.AllowXmlEditing = True
         Dim W As MainWindow = Start()
         Dim Said As New List(Of String)
-        Dim Note As Action(Of Form) = Sub(F)
-                                          Said.Add(Message(F))
-                                          F.Close()
-                                      End Sub
-        Answer(Sub() W.WriteXMLToFileToolStripMenuItem.PerformClick(), Note)
+        Answer(Sub() W.WriteXMLToFileToolStripMenuItem.PerformClick(), Note(Said))
         Direct(W, "connectexample RecordCollection")
         Cfg.AllowXmlEditing = False
-        Answer(Sub() W.btnWriteXmlToFile.PerformClick(), Note)
+        Answer(Sub() W.btnWriteXmlToFile.PerformClick(), Note(Said))
         Assert.Equal({"No XML-data is present.", "Your current settings does not allow XML editing."}, Said)
         Cfg.AllowXmlEditing = True
         Dim Path As String = IO.Path.Combine(Folder, "out.xml")

@@ -90,9 +90,12 @@ Public MustInherit Class UITest
         Assert.Equal(Steps.Length, Done.Count)
     End Sub
 
-    ''' <summary>The text of a message box.</summary>
-    Protected Shared Function Message(ByVal F As Form) As String
-        Return CStr(F.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(F))
+    ''' <summary>Notes the text of a message box and closes it.</summary>
+    Protected Shared Function Note(ByVal Said As List(Of String)) As Action(Of Form)
+        Return Sub(F)
+                   Said.Add(CStr(F.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(F)))
+                   F.Close()
+               End Sub
     End Function
 
     ''' <summary>Clicks the button of a message box or dialog that shows this text.</summary>
