@@ -30,7 +30,7 @@ Public Class ConnectToXmlDialog
 
     Public ReadOnly Property Filename() As String
         Get
-            Return Me.txtFilename.Text
+            Return Me.txtFilename.Text.Trim
         End Get
     End Property
 

@@ -29,9 +29,9 @@ Public Class JobTests
         Dim First As String = NewFile("first.xml", "<Library><Book /></Library>")
         Dim Second As String = NewFile("second.xml", "<Shelf />")
         Dim W As MainWindow = Start()
-        For Each Path As String In {First, Second}
+        For Each Typed As String In {First, " " & Second & " "}
             Answer(Sub() W.btnConnectXmlSource.PerformClick(), Sub(F)
-                                                                   DirectCast(F, ConnectToXmlDialog).txtFilename.Text = Path
+                                                                   DirectCast(F, ConnectToXmlDialog).txtFilename.Text = Typed
                                                                    DirectCast(F, ConnectToXmlDialog).btnOK.PerformClick()
                                                                End Sub)
         Next

@@ -68,15 +68,16 @@ Public MustInherit Class UITest
 
     ''' <summary>
     ''' Runs Action and answers each modal form that opens meanwhile with the next of Steps. A step is
-    ''' posted to the form's queue, so a dialog it opens in turn is answered by the next step.
+    ''' posted to the form's queue, so a dialog it opens in turn is answered by the next step. A form
+    ''' beyond the steps is closed, and fails the count.
     ''' </summary>
     Protected Shared Sub Answer(ByVal Action As Action, ByVal ParamArray Steps() As Action(Of Form))
         Dim Done As New List(Of Form)
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
                                Dim Top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault
-                               If Top IsNot Nothing AndAlso Top.Modal AndAlso Top.Visible AndAlso Not Done.Contains(Top) AndAlso Done.Count < Steps.Length Then
-                                   Dim Stp As Action(Of Form) = Steps(Done.Count)
+                               If Top IsNot Nothing AndAlso Top.Modal AndAlso Top.Visible AndAlso Not Done.Contains(Top) Then
+                                   Dim Stp As Action(Of Form) = If(Done.Count < Steps.Length, Steps(Done.Count), Sub(F) F.Close())
                                    Done.Add(Top)
                                    Top.BeginInvoke(Sub() Stp(Top))
                                End If
