@@ -73,7 +73,6 @@ Public Class MainWindow
 
     Private Sub ExecuteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExecuteToolStripMenuItem.Click, btnExecute.Click
         If Me.TabControl1.SelectedTab Is Me.tabEdit Then
-            Dim XPath As String = ""
             ' A non-blank selection runs only that text. This lets one line of a multi-query file
             ' be executed.
             If Me.txtInput.SelectedText.Trim = "" Then
