@@ -133,7 +133,7 @@ Public Class ConnectToXmlDialog
                 String.Compare(Dir.Name, "Temp", True) = 0 OrElse _
                 String.Compare(Dir.Name, "System32", True) = 0 OrElse _
                 String.Compare(Dir.FullName, Me.mProgsPath, True) = 0 OrElse _
-                ((CInt(Dir.Attributes) And CInt(FileAttributes.Hidden)) <> 0 And Deph > 1) Then
+                ((Dir.Attributes And FileAttributes.Hidden) <> 0 And Deph > 1) Then
                 'Do nothing
             Else
                 ' The count is checked only when a folder is entered, so one folder can push the
