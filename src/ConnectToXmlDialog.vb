@@ -172,7 +172,7 @@ Public Class ConnectToXmlDialog
         Me.btnOK_Click(Sender, New System.EventArgs)
     End Sub
 
-    Private Sub lstLocal_SelectedIndexChanged(ByVal Sender As Object) Handles lstRecent.Click, lstRecent.SelectedIndexChanged, lstLocal.SelectedIndexChanged, lstRecent.Click
+    Private Sub lstLocal_SelectedIndexChanged(ByVal Sender As Object) Handles lstRecent.Click, lstRecent.SelectedIndexChanged, lstLocal.SelectedIndexChanged
         If Me.mIsInitialized AndAlso CType(Sender, XmlFileList).SelectedFileFullPath <> "" Then
             Me.txtFilename.Text = CType(Sender, XmlFileList).SelectedFileFullPath
         End If
